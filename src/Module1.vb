@@ -159,7 +159,7 @@ Module Module1
                 Exit Sub
             Else
                 swTrustPath(strPath)
-                Shell(RunString, AppWinStyle.NormalFocus)
+                Interaction.Shell(RunString, AppWinStyle.NormalFocus)
             End If
         Catch e As Exception
             Dim strText As String = ""
@@ -215,12 +215,12 @@ Module Module1
                 GetLongPathName = ""
                 Exit Function
             End If
-            If Right(sShortName, 1) = "\" Then sShortName = Left(sShortName, Len(sShortName) - 1)
+            If Right(sShortName, 1) = "\" Then sShortName = Strings.Left(sShortName, Len(sShortName) - 1)
             sShortName = sShortName & "\"
             iSlashPos = InStr(4, sShortName, "\")
             Do Until iSlashPos = 0
 
-                sFileName = Dir(Left(sShortName, iSlashPos - 1), FileAttribute.Directory + FileAttribute.Hidden + FileAttribute.System)
+                sFileName = Dir(Strings.Left(sShortName, iSlashPos - 1), FileAttribute.Directory + FileAttribute.Hidden + FileAttribute.System)
                 If sFileName = "" Then
                     GetLongPathName = ""
                     Exit Function
@@ -229,7 +229,7 @@ Module Module1
                 End If
                 iSlashPos = InStr(iSlashPos + 1, sShortName, "\")
             Loop
-            GetLongPathName = Left(sShortName, 2) & sTemp
+            GetLongPathName = Strings.Left(sShortName, 2) & sTemp
 
         Catch e As Exception
             TopmostMessageBox.Show("Error occurred in getting path Name:" & Err().Number & vbCr & vbCr & Err().Description & vbCr & vbCr & "|" & sTemp & "|", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -382,8 +382,8 @@ L0:
     Public Function GetSystemCode() As String
         Dim strBiosHash As String = HashAllInto6UpperCaseLetters(apiGetBiosInfo())
         Dim strDriveHash As String = HashAllInto6UpperCaseLetters(apiGetHDSerial())
-        strBiosHash = Left(strBiosHash, 3)
-        strDriveHash = Left(strDriveHash, 2)
+        strBiosHash = Strings.Left(strBiosHash, 3)
+        strDriveHash = Strings.Left(strDriveHash, 2)
         Return strBiosHash & strDriveHash
 
     End Function
@@ -445,7 +445,7 @@ L0:
             strBios = strBios & "XXXXXXX"
         End If
         strBios = Replace(strBios, " ", "")
-        strBios = Trim(Left(strBios, 6))
+        strBios = Trim(Strings.Left(strBios, 6))
         apiGetBiosInfo = strBios
         Exit Function
     End Function
@@ -457,7 +457,7 @@ L0:
         Dim objFileSysDrive As Object
         objFileSys = CreateObject("Scripting.FileSystemObject")
         objFileSysDrive = objFileSys.Drives("C")
-        apiGetHDSerial = Left(Hex(objFileSysDrive.SerialNumber), 4) & "-" & Right(Hex(objFileSysDrive.SerialNumber), 4)
+        apiGetHDSerial = Strings.Left(Hex(objFileSysDrive.SerialNumber), 4) & "-" & Right(Hex(objFileSysDrive.SerialNumber), 4)
         Exit Function
 L0:
         apiGetHDSerial = "XXXXXXX"
@@ -492,7 +492,7 @@ L0:
             End If
         Next intI
         strHash = strNumbers & strHash
-        strHash = Left(strHash, 6)
+        strHash = Strings.Left(strHash, 6)
         HashAllInto6UpperCaseLetters = strHash
     End Function
     Public Function GetWindowsEdition() As String
@@ -542,7 +542,7 @@ L0:
         keyRHKCU = Registry.CurrentUser.OpenSubKey(strSubKey, False)
         If Not keyRHKCU Is Nothing Then
             GetLatestAccessLocation = keyRHKCU.GetValue("")
-            GetLatestAccessLocation = Left(GetLatestAccessLocation, Len(GetLatestAccessLocation) - 12)
+            GetLatestAccessLocation = Strings.Left(GetLatestAccessLocation, Len(GetLatestAccessLocation) - 12)
         End If
 
         If Len(GetLatestAccessLocation) < 5 Then
@@ -564,7 +564,7 @@ L0:
                 Return "Access.Application.14 or 15 or 16 in ClassesRoot not present"
             Else
                 GetLatestAccessLocation = keyRHKCU.GetValue("")
-                GetLatestAccessLocation = Left(GetLatestAccessLocation, InStr(GetLatestAccessLocation, "MSACCESS.EXE") - 1)
+                GetLatestAccessLocation = Strings.Left(GetLatestAccessLocation, InStr(GetLatestAccessLocation, "MSACCESS.EXE") - 1)
                 GetLatestAccessLocation = Mid$(GetLatestAccessLocation, 2)
                 If blnFullVersion Then
                     If System.IO.File.Exists(GetLatestAccessLocation & "ACCWIZ\ACWZTOOL.ACCDE") = False Then
@@ -590,7 +590,7 @@ L0:
                 Dim keyRead As RegistryKey
                 'this function trusts the path given to it so the macros will run.
                 If InStrRev(strPathToTrust, ".") > InStrRev(strPathToTrust, "\") Then ' it contains a period (. - dot) and this is a file (not just a path), so excise the file at the last portion
-                    strPathToTrust = Left(strPathToTrust, InStrRev(strPathToTrust, "\"))
+                    strPathToTrust = Strings.Left(strPathToTrust, InStrRev(strPathToTrust, "\"))
                 ElseIf InStrRev(strPathToTrust, ".") < InStrRev(strPathToTrust, "\") And InStrRev(strPathToTrust, "\") < Len(strPathToTrust) Then 'this is just a path
                     strPathToTrust = strPathToTrust & "\"
                 End If
