@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports Microsoft.Win32
 Imports Xunit
 
@@ -10,7 +11,9 @@ Public Class RegistryTests
     Implements IDisposable
 
     Private Const strAppPathKey As String = "Software\Microsoft\Windows\CurrentVersion\App Paths\msaccess.exe"
-    Private Const strTrustKey As String = "SOFTWARE\Microsoft\Office\16.0\Access\Security\Trusted Locations\ShoWorks"
+    ' swTrustPath names its keys after the program's title.
+    Private Shared ReadOnly strTrustKey As String = "SOFTWARE\Microsoft\Office\16.0\Access\Security\Trusted Locations\" &
+        GetType(Module1).GetField("strProgramTitle", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
     Private ReadOnly strFolder As String = Path.Combine(Path.GetTempPath(), "swstarter" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
