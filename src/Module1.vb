@@ -37,7 +37,7 @@ Module Module1
                              ByVal nSize As Long _
                             ) As Long
 
-    Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Long, ByVal lpFileName As String) As Long
+    Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
 
     Private strConfigPath As String = CurrentPath() & "\swconfig.ini"
@@ -526,12 +526,15 @@ L0:
                 If keyRHKCR Is Nothing Then
                     Return "0"
                 Else
+                    keyRHKCR.Close()
                     Return "14"
                 End If
             Else
+                keyRHKCR.Close()
                 Return "15"
             End If
         End If
+        keyRHKCR.Close()
 
 
     End Function
@@ -566,15 +569,16 @@ L0:
                 GetLatestAccessLocation = keyRHKCU.GetValue("")
                 GetLatestAccessLocation = Strings.Left(GetLatestAccessLocation, InStr(GetLatestAccessLocation, "MSACCESS.EXE") - 1)
                 GetLatestAccessLocation = Mid$(GetLatestAccessLocation, 2)
-                If blnFullVersion Then
-                    If System.IO.File.Exists(GetLatestAccessLocation & "ACCWIZ\ACWZTOOL.ACCDE") = False Then
-                        If System.IO.File.Exists(GetLatestAccessLocation & "ADDINS\ACCOLK.DLL") = False Then
-                            GetLatestAccessLocation = "unavailable"
-                        End If
-                    End If
-                End If
             End If
 
+        End If
+        keyRHKCU.Close()
+        If blnFullVersion Then
+            If System.IO.File.Exists(GetLatestAccessLocation & "ACCWIZ\ACWZTOOL.ACCDE") = False Then
+                If System.IO.File.Exists(GetLatestAccessLocation & "ADDINS\ACCOLK.DLL") = False Then
+                    GetLatestAccessLocation = "unavailable"
+                End If
+            End If
         End If
 
 
@@ -607,6 +611,7 @@ L0:
                     Else
 
                         strRelevantPath = keyRead.GetValue("Path")
+                        keyRead.Close()
                         If strRelevantPath = strPathToTrust Then
                             swTrustPath = True
                             Exit Function
@@ -621,6 +626,7 @@ L0:
                 keyHKCU.SetValue("AllowSubfolders", 1, Microsoft.Win32.RegistryValueKind.DWord)
                 keyHKCU.SetValue("Description", "Set by ShoWorks 2016", Microsoft.Win32.RegistryValueKind.String)
                 keyHKCU.SetValue("Date", Now, Microsoft.Win32.RegistryValueKind.String)
+                keyHKCU.Close()
                 swTrustPath = True
             End If
         Catch e As Exception
