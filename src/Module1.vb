@@ -28,7 +28,7 @@ Module Module1
                              ByVal lpSectorsPerCluster As Long, _
                              ByVal lpBytesPerSector As Long, _
                              ByVal lpNumberOfFreeClusters As Long, _
-                             ByVal lpTtoalNumberOfClusters As Long _
+                             ByVal lpTotalNumberOfClusters As Long _
                             ) As Long
 
     Private Declare Function api_GetComputerName Lib "Kernel32" _
@@ -190,13 +190,13 @@ Module Module1
     End Sub
     Public Function GetCurrentDataFile() As String
         Dim length As Integer
-        Dim Kommand As String = Command()
+        Dim strCommand As String = Command()
         GetCurrentDataFile = ""
 
-        length = Len(Kommand)
+        length = Len(strCommand)
         If length > 0 Then
-            If Right(Kommand, 5) = ".fair" Then
-                GetCurrentDataFile = Kommand
+            If Right(strCommand, 5) = ".fair" Then
+                GetCurrentDataFile = strCommand
             End If
         End If
         If GetCurrentDataFile = "" Then GetCurrentDataFile = GetIniSetting(strProductName, "Item 1", strMRUPath)
