@@ -113,7 +113,7 @@ Public NotInheritable Class AboutBox1
 
       End If
 
-      lblWindowsVersion.Text = My.Computer.Info.OSFullName.ToString & nType
+      lblWindowsVersion.Text = My.Computer.Info.OSFullName & nType
 
       ' Convert to gigabytes.
       lblWindowsPlatform.Text = String.Format("{0:n2}", My.Computer.Info.TotalPhysicalMemory / 1073741824) & " GB      (" & String.Format("{0:n2}", My.Computer.Info.AvailablePhysicalMemory / 1073741824) & " GB available)"

@@ -128,7 +128,7 @@ Module Module1
                 If blnDebug Then TopmostMessageBox.Show("normal mode, path to Access is: " & GetLatestAccessLocation(True), MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
-            strCommand = Command.ToString
+            strCommand = Command()
             strDirectory = GetLatestAccessLocation(True)
             If InStr(strCommand, "companion") > 0 Then
                 If strDirectory = "unavailable" Then

@@ -167,7 +167,7 @@ Public Class SplashWindow
 
         Dim sBuffer As String = Space(1024)
         Dim nBufferSize As Integer = 1024
-        Dim nCharsCopied As Object
+        Dim nCharsCopied As Integer
         Dim s As String
         Dim nDualSpaceLoc As Integer
 
